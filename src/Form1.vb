@@ -150,7 +150,12 @@ Public Class Form1
             Dim managementObject As ManagementObject = New ManagementObject(managementPath)
             Dim args(0) As Object
             args(0) = input_computername.Text
-            managementObject.InvokeMethod("Rename", args)
+            ' The result is a Win32 error code, and 0 means success.
+            Dim ReturnStatus As UInt32 = managementObject.InvokeMethod("Rename", args)
+            If ReturnStatus <> 0 Then
+                MsgBox(Convert.ToString(ReturnStatus) & " Error occurred while changing the computer name")
+                Exit Sub
+            End If
             ' The new name takes effect only after a restart.
             MsgBox("Computer Name Changed, Reboot Required.")
 

@@ -124,8 +124,12 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub ChangeNameRenamesAndRestarts()
+    Public Sub ChangeNameRenamesAndRestartsOnlyOnSuccess()
         Using window As JoinDomain.Form1 = OpenWindow()
+            ' A refused rename (empty name: 87) says so and does not restart.
+            Assert.Equal({"87 Error occurred while changing the computer name"}, MessagesOf(AddressOf window.btn_computerName.PerformClick))
+            Assert.DoesNotContain("Win32Shutdown", output.ToString())
+            output.GetStringBuilder().Clear()
             window.input_computername.Text = "NEWPC01"
             Assert.Equal({"Computer Name Changed, Reboot Required."}, MessagesOf(AddressOf window.btn_computerName.PerformClick))
             Assert.Equal({"Rename(Name=NEWPC01) of '" & Net.Dns.GetHostName() & "' returned 0",
